@@ -42,6 +42,27 @@ public class NLorlavexLM: NLorlavexObject, IDisposable
     /// </summary>
     static Mutex mtx = new Mutex();
 
+    /// <summary>
+    /// Creates the engine's lexicon manager and hooks its events to FireHasEvent. A failure to
+    /// create it is recorded like any call's, and mdotLex stays null.
+    /// </summary>
+    /// <param name="parms">Object on which FireEventHasEvent invokes the handler, or the Control
+    /// it marshals the handler to. null runs handlers on the event thread.</param>
+    public NLorlavexLM(object parms)
+    {
+        mParms = parms;
+        try
+        {
+            mdotLex = new NLexiconKitLib.NLorlavexLM();
+            mdotLex.ClientHasEvent += new NLexiconKitLib._INLorlavexLMEvents_ClientHasEventEventHandler( this.FireHasEvent );
+            clear_com_error();
+        }
+        catch( Exception e )
+        {
+             handle_com_error( e );
+        }
+    }
+
 
     /// <summary>
     /// Dispose.
@@ -1044,14 +1065,13 @@ public class NLorlavexLM: NLorlavexObject, IDisposable
         pos = msErrorMessage.IndexOf( "0x800F" );
         if( pos>=0 )
         {
-            // Takes 10 characters starting 9 past the "0x800F" match. The whole "0x800F" prefix
-            // and the 4 hex digits after it span 10 characters, so the copy begins past the
-            // HRESULT text. This assumes the message carries at least pos+19 characters, or
-            // Substring throws out of this handler.
-            msErrorString = msErrorMessage.Substring( pos+9, 10 ); //String of HEX Digits
-            // Parses the copied text as base 16. A value that is not 10 hex digits makes
-            // Convert.ToInt32 throw here, inside the error handler, so the exception escapes to
-            // the caller.
+            // Takes the 10 characters of the HRESULT text, the "0x800F" prefix and the 4 hex
+            // digits after it, starting at the match. This assumes the message carries at least
+            // pos+10 characters, or Substring throws out of this handler.
+            msErrorString = msErrorMessage.Substring( pos, 10 ); //String of HEX Digits
+            // Parses the copied text, its 0x prefix included, as base 16. Text that is not hex
+            // digits makes Convert.ToInt32 throw here, inside the error handler, so the exception
+            // escapes to the caller.
             mnErrorCode = Convert.ToInt32( msErrorString, 16 );
         }
     }
