@@ -13,6 +13,17 @@ namespace Lorlavex.ProfileKit
         private int _resourceIndex;
         private NLorlavexObject _lorlavexObject;
         static NLorlavexPMEvent() { }
+
+        /// <summary>
+        /// Views the event at resourceIndex of lorlavexObject, the object that raised it.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public NLorlavexPMEvent(NLorlavexObject lorlavexObject, int resourceIndex)
+        {
+            _lorlavexObject = lorlavexObject;
+            _resourceIndex = resourceIndex;
+        }
+
         public LorlavexCallback LorlavexCallback
         {
             // Casting an int to an enum never checks it, so a number with no matching

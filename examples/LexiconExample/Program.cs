@@ -2,6 +2,7 @@ using System;
 using System.IO;
 using System.Threading;
 using Lorlavex.LexiconKit;
+using Lorlavex.ProfileKit;
 using Lorlavex.Shared;
 
 namespace LexiconExample
@@ -45,6 +46,9 @@ namespace LexiconExample
                 NLorlavexLMEvent lmEvent = lm.GetLorlavexLMEvent(1);
                 Console.WriteLine("HasEvent ({0}, {1}): event {2}, {3}, flags {4}, {5}%, {6} of {7} into {8}",
                     e.Parm1, e.Parm2, lmEvent.ID, lmEvent.LorlavexCallback, lmEvent.Flags, lmEvent.Progress, lmEvent.Function, lmEvent.File, lmEvent.Text);
+                NLorlavexPMEvent pmEvent = new NLorlavexPMEvent(lm, 1);
+                Console.WriteLine("As a profile manager event: event {0}, {1}, {2}%, {3} of {4} into {5}",
+                    pmEvent.ID, pmEvent.LorlavexCallback, pmEvent.Progress, pmEvent.Function, pmEvent.File, pmEvent.Text);
                 received.Set();
             };
             lm.RegisterCallback(LorlavexCallback.callback_All);
