@@ -103,6 +103,14 @@ public class NLorlavexLM
         return items[nIndex - nBase];
     }
 
+    /// <summary>
+    /// A pronunciation by lexicon, word and pronunciation IDs.
+    /// </summary>
+    private Pronunciation FindPronunciation(int nLexiconID, int nWordID, int nPronunciationID)
+    {
+        return At(At(FindLexicon(nLexiconID).Words, nWordID, 1).Pronunciations, nPronunciationID, 1);
+    }
+
     private static void Add(Lexicon lexicon, string sWord, string sPronunciation, LorlavexPartOfSpeech ePartOfSpeech, int nType)
     {
         Word word = lexicon.Words.Find(w => w.Spelling == sWord);
@@ -229,9 +237,9 @@ public class NLorlavexLM
             case LorlavexResourceNumberProperty.kLorlavexResourceLexiconSpeechResource:
                 return (int)FindLexicon(nIndex1).Type;
             case LorlavexResourceNumberProperty.LorlavexPronunciationPartOfSpeech:
-                return (int)At(At(FindLexicon(nIndex1).Words, nIndex2, 1).Pronunciations, nIndex3, 1).PartOfSpeech;
+                return (int)FindPronunciation(nIndex1, nIndex2, nIndex3).PartOfSpeech;
             case LorlavexResourceNumberProperty.LorlavexPronunciationType:
-                return At(At(FindLexicon(nIndex1).Words, nIndex2, 1).Pronunciations, nIndex3, 1).Type;
+                return FindPronunciation(nIndex1, nIndex2, nIndex3).Type;
             case LorlavexResourceNumberProperty.LorlavexCallback:
                 return (int)At(mEvents, nIndex1, 1).Callback;
             case LorlavexResourceNumberProperty.LorlavexCallbackFlags:
@@ -259,7 +267,7 @@ public class NLorlavexLM
             case LorlavexResourceStringProperty.kLorlavexResourceWordSpelling:
                 return At(FindLexicon(nIndex1).Words, nIndex2, 1).Spelling;
             case LorlavexResourceStringProperty.LorlavexPronunciationPhonemes:
-                return At(At(FindLexicon(nIndex1).Words, nIndex2, 1).Pronunciations, nIndex3, 1).Phonemes;
+                return FindPronunciation(nIndex1, nIndex2, nIndex3).Phonemes;
             case LorlavexResourceStringProperty.LorlavexCallbackFile:
                 return At(mEvents, nIndex1, 1).File;
             case LorlavexResourceStringProperty.LorlavexCallbackFunction:
@@ -307,22 +315,22 @@ public class NLorlavexLM
         {
             throw Refused(e.Message);
         }
-        List<string[]> entries = new List<string[]>();
+        List<KeyValuePair<string, Pronunciation>> entries = new List<KeyValuePair<string, Pronunciation>>();
         foreach (string line in lines)
         {
             string[] fields = line.Split('\t');
-            int n;
-            if (fields.Length != 4 || !int.TryParse(fields[2], out n) || !int.TryParse(fields[3], out n))
+            int nPartOfSpeech, nType;
+            if (fields.Length != 4 || !int.TryParse(fields[2], out nPartOfSpeech) || !int.TryParse(fields[3], out nType))
                 throw Refused("Bad line in '" + sFileName + "': " + line);
-            entries.Add(fields);
+            entries.Add(new KeyValuePair<string, Pronunciation>(fields[0], new Pronunciation { Phonemes = fields[1], PartOfSpeech = (LorlavexPartOfSpeech)nPartOfSpeech, Type = nType }));
         }
         Lexicon lexicon = mLexicons.Find(l => l.Type == eLorlavexSpeechResource && l.Name == sName);
         if (lexicon == null)
             lexicon = FindLexicon(DefineResource(eLorlavexSpeechResource, sName, ""));
         if (nOptions != 1)
             lexicon.Words.Clear();
-        foreach (string[] fields in entries)
-            Add(lexicon, fields[0], fields[1], (LorlavexPartOfSpeech)int.Parse(fields[2]), int.Parse(fields[3]));
+        foreach (KeyValuePair<string, Pronunciation> entry in entries)
+            Add(lexicon, entry.Key, entry.Value.Phonemes, entry.Value.PartOfSpeech, entry.Value.Type);
         RecordEvent("ImportResource", sFileName, nOptions, lexicon);
     }
 
