@@ -102,7 +102,7 @@ namespace Lorlavex.ProfileKit
         {
             [MethodImpl(MethodImplOptions.NoInlining)]
             get { 
-                ulong reference = _lorlavexObject.GetResourceLargeNumberProperty(Lorlavex.Shared.LorlavexResourceNumberProperty.TimeStamp, _resourceIndex, 0, 0); 
+                ulong reference = _lorlavexObject.GetResourceLargeNumberProperty(Lorlavex.Shared.LorlavexResourceNumberProperty.TimeStampEnd, _resourceIndex, 0, 0); 
                 DateTime dt = DateTime.FromFileTimeUtc((long)reference);
                 return(dt);
             }

@@ -56,6 +56,7 @@ public enum LorlavexResourceNumberProperty
     LorlavexCallbackWorkCompletedPercent = 9,
     Interference = 10,
     TimeStamp = 11,
+    TimeStampEnd = 12,
     ID = LorlavexCallbackSerialNumber,
     Progress = LorlavexCallbackWorkCompletedPercent
 }

@@ -1,3 +1,4 @@
+using System;
 using System.IO;
 using Lorlavex.LexiconKit;
 using Lorlavex.ProfileKit;
@@ -8,6 +9,27 @@ namespace Lorlavex.Tests
 {
 	public class ProfileKitTests
 	{
+		/// <summary>
+		/// Answers each number property with its own number.
+		/// </summary>
+		class PropertyNumbers : NLorlavexObject
+		{
+			public override int GetLastError() { return 0; }
+			public override string GetLastErrorMessage() { return ""; }
+			public override string GetLastErrorString() { return ""; }
+			public override int GetResourceCount(LorlavexSpeechResource resource, int index1, int index2) { return 0; }
+			public override int GetResourceNumberProperty(LorlavexResourceNumberProperty property, int index1, int index2, int index3) { return (int)property; }
+			public override string GetResourceStringProperty(LorlavexResourceStringProperty property, int index1, int index2, int index3) { return ""; }
+		}
+
+		[Fact]
+		public void PMEventReadsTheBeginAndEndTimeStampsApart()
+		{
+			NLorlavexPMEvent pmEvent = new NLorlavexPMEvent(new PropertyNumbers(), 1);
+			Assert.Equal(DateTime.FromFileTimeUtc((long)LorlavexResourceNumberProperty.TimeStamp), pmEvent.TimeStampBegin);
+			Assert.Equal(DateTime.FromFileTimeUtc((long)LorlavexResourceNumberProperty.TimeStampEnd), pmEvent.TimeStampEnd);
+		}
+
 		[Fact]
 		public void PMEventReadsTheLexiconEventThroughNLorlavexObject()
 		{
