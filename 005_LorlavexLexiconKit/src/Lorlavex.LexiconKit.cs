@@ -992,19 +992,24 @@ public class NLorlavexLM: NLorlavexObject, IDisposable
                 }
                 catch( Exception e )
                 {
-                     // Only handlers reached through mParms have their exceptions recorded. The
-                     // direct call below lets exceptions escape this thread.
+                     // A handler's exception is recorded, on this path and the direct one below,
+                     // so it never escapes this thread and the mutex is always released.
                      handle_com_error( e );
                 }
             }
             else
             {
                 // Runs every subscriber synchronously on the event thread.
-                HasEvent( this, eArgs );
+                try
+                {
+                    HasEvent( this, eArgs );
+                }
+                catch( Exception e )
+                {
+                     handle_com_error( e );
+                }
             }
         }
-        // Not in a finally block. If HasEvent throws on the direct-call path below, the mutex is
-        // never released, and later events from every instance wait forever.
         mtx.ReleaseMutex();
     }
 
@@ -1050,29 +1055,30 @@ public class NLorlavexLM: NLorlavexObject, IDisposable
     private void handle_com_error( Exception e )
     {
         int pos=0;
+        int nCode=0;
 
         // Matches on the type name string rather than the type, so any exception class named
-        // COMException gets here. Every such exception is recorded as invalid argument, whatever
-        // its HRESULT, and the message text is not kept.
-        if( e.GetType().Name=="COMException" )
+        // COMException gets here. One with E_INVALIDARG is recorded as invalid argument; any other
+        // HRESULT is recorded below with the exception's message.
+        if( e.GetType().Name=="COMException" && e.HResult==unchecked( (int)2147942487 ) )
         {
             set_invalid_arg_error();
             return;
         }
-        // Only the message is refreshed for non-COM exceptions. If no "0x800F" text is found,
-        // mnErrorCode and msErrorString keep the values from the previous call.
+        // The exception's own HRESULT is recorded, unless its message carries "0x800F" HRESULT
+        // text, whose code is taken instead.
         msErrorMessage = e.Message;
+        mnErrorCode = e.HResult;
+        msErrorString = String.Format( "Error code {0}", (uint)e.HResult );
         pos = msErrorMessage.IndexOf( "0x800F" );
-        if( pos>=0 )
+        // The 8 characters after the 0x prefix must be there and be hex digits.
+        if( pos>=0 && pos+10<=msErrorMessage.Length
+            && Int32.TryParse( msErrorMessage.Substring( pos+2, 8 ), System.Globalization.NumberStyles.AllowHexSpecifier, null, out nCode ) )
         {
             // Takes the 10 characters of the HRESULT text, the "0x800F" prefix and the 4 hex
-            // digits after it, starting at the match. This assumes the message carries at least
-            // pos+10 characters, or Substring throws out of this handler.
+            // digits after it, starting at the match.
             msErrorString = msErrorMessage.Substring( pos, 10 ); //String of HEX Digits
-            // Parses the copied text, its 0x prefix included, as base 16. Text that is not hex
-            // digits makes Convert.ToInt32 throw here, inside the error handler, so the exception
-            // escapes to the caller.
-            mnErrorCode = Convert.ToInt32( msErrorString, 16 );
+            mnErrorCode = nCode;
         }
     }
 

@@ -1,6 +1,7 @@
 using System;
 using System.IO;
 using System.Reflection;
+using System.Runtime.InteropServices;
 using System.Threading;
 using Lorlavex.LexiconKit;
 using Lorlavex.Shared;
@@ -227,10 +228,40 @@ namespace Lorlavex.Tests
 			Assert.Equal("Error code 0", lm.GetLastErrorString());
 
 			// An engine error that is not a COMException carries its HRESULT in its message.
-			typeof(NLorlavexLM).GetMethod("handle_com_error", BindingFlags.NonPublic | BindingFlags.Instance, null, new[] { typeof(Exception) }, null)
-				.Invoke(lm, new object[] { new InvalidOperationException("Engine failed: 0x800F0203") });
+			MethodInfo record = typeof(NLorlavexLM).GetMethod("handle_com_error", BindingFlags.NonPublic | BindingFlags.Instance, null, new[] { typeof(Exception) }, null);
+			record.Invoke(lm, new object[] { new InvalidOperationException("Engine failed: 0x800F0203") });
 			Assert.Equal(unchecked((int)0x800F0203), lm.GetLastError());
 			Assert.Equal("0x800F0203", lm.GetLastErrorString());
+			// Without the whole HRESULT text, the exception's own HRESULT is kept.
+			InvalidOperationException cutShort = new InvalidOperationException("Engine failed: 0x800F");
+			record.Invoke(lm, new object[] { cutShort });
+			Assert.Equal(cutShort.HResult, lm.GetLastError());
+			Assert.Equal("Engine failed: 0x800F", lm.GetLastErrorMessage());
+			// A COMException other than E_INVALIDARG keeps its own code and message.
+			record.Invoke(lm, new object[] { new COMException("Engine busy", unchecked((int)0x80004005)) });
+			Assert.Equal(unchecked((int)0x80004005), lm.GetLastError());
+			Assert.Equal("Engine busy", lm.GetLastErrorMessage());
+			Assert.Equal("Error code 2147500037", lm.GetLastErrorString());
+			// After a good call, a failure with no HRESULT text records its own HRESULT, not 0.
+			lm.ShowDialog(LorlavexDialog.SDKDialogProperties);
+			InvalidCastException failed = new InvalidCastException("No such interface");
+			record.Invoke(lm, new object[] { failed });
+			Assert.Equal(failed.HResult, lm.GetLastError());
+		}
+
+		[Fact]
+		public void AHandlerThatThrowsIsRecordedAndLaterEventsStillArrive()
+		{
+			NLorlavexLM lm = new NLorlavexLM(null);
+			lm.HasEvent += (source, e) => { throw new InvalidOperationException("Handler failed"); };
+			lm.FireEventHasEvent();
+			Assert.Equal("Handler failed", lm.GetLastErrorMessage());
+
+			NLorlavexLM other = new NLorlavexLM(null);
+			ManualResetEvent delivered = new ManualResetEvent(false);
+			other.HasEvent += (source, e) => delivered.Set();
+			other.FireHasEvent();
+			Assert.True(delivered.WaitOne(5000));
 		}
 	}
 }
