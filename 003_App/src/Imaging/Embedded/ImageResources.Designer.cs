@@ -45,6 +45,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes01)) {
                     Image source = Image.FromStream(stream);
                     image01 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image01;
@@ -55,6 +56,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes02)) {
                     Image source = Image.FromStream(stream);
                     image02 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image02;
@@ -65,6 +67,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes03)) {
                     Image source = Image.FromStream(stream);
                     image03 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image03;
@@ -75,6 +78,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes04)) {
                     Image source = Image.FromStream(stream);
                     image04 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image04;
@@ -85,6 +89,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes05)) {
                     Image source = Image.FromStream(stream);
                     image05 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image05;
@@ -95,6 +100,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes06)) {
                     Image source = Image.FromStream(stream);
                     image06 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image06;
@@ -105,6 +111,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes07)) {
                     Image source = Image.FromStream(stream);
                     image07 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image07;
@@ -115,6 +122,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes08)) {
                     Image source = Image.FromStream(stream);
                     image08 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image08;
@@ -125,6 +133,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes09)) {
                     Image source = Image.FromStream(stream);
                     image09 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image09;
@@ -135,6 +144,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes10)) {
                     Image source = Image.FromStream(stream);
                     image10 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image10;
@@ -145,6 +155,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes11)) {
                     Image source = Image.FromStream(stream);
                     image11 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image11;
@@ -155,6 +166,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes12)) {
                     Image source = Image.FromStream(stream);
                     image12 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image12;
@@ -165,6 +177,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes13)) {
                     Image source = Image.FromStream(stream);
                     image13 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image13;
@@ -182,6 +195,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes14)) {
                     Image source = Image.FromStream(stream);
                     image14 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image14;
@@ -192,6 +206,7 @@ namespace Imaging.Embedded {
                 using (MemoryStream stream = new MemoryStream(ImageBytes15)) {
                     Image source = Image.FromStream(stream);
                     image15 = new Bitmap(source, source.Size);
+                    source.Dispose();
                 }
             }
             return image15;
