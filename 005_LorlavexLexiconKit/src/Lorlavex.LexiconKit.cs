@@ -1069,7 +1069,7 @@ public class NLorlavexLM: NLorlavexObject, IDisposable
         // text, whose code is taken instead.
         msErrorMessage = e.Message;
         mnErrorCode = e.HResult;
-        msErrorString = String.Format( "Error code {0}", (uint)e.HResult );
+        msErrorString = String.Format( Lorlavex.Shared.Properties.Strings.m_strProcessException, (uint)e.HResult );
         pos = msErrorMessage.IndexOf( "0x800F" );
         // The 8 characters after the 0x prefix must be there and be hex digits.
         if( pos>=0 && pos+10<=msErrorMessage.Length
