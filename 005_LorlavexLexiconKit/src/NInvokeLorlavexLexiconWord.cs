@@ -26,7 +26,7 @@ namespace Lorlavex.LexiconKit
 		public string Spelling
 		{
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            get { return (string)m_LorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.kLorlavexResourceWordSpelling, (int)m_nLexiconID, (int)m_nWordID, (int)0);}			
+            get { return m_LorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.kLorlavexResourceWordSpelling, m_nLexiconID, m_nWordID, 0);}			
 		}
 
 		/// <summary>
@@ -39,7 +39,7 @@ namespace Lorlavex.LexiconKit
 		{
 			// The word ID narrows the count to this entry, whereas the lexicon-level count passes
 			// 0 in this slot to cover the whole lexicon.
-			return m_LorlavexLM.GetResourceCount(eLorlavexSpeechResource,(int)m_nLexiconID,(int)m_nWordID);							
+			return m_LorlavexLM.GetResourceCount(eLorlavexSpeechResource,m_nLexiconID,m_nWordID);							
 		}
 
 		/// <summary>
@@ -76,7 +76,7 @@ namespace Lorlavex.LexiconKit
 		public LorlavexSpeechResource SpeechResource
 		{
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            get { return (LorlavexSpeechResource)m_LorlavexLM.GetResourceNumberProperty(LorlavexResourceNumberProperty.kLorlavexResourceLexiconSpeechResource, (int) m_nLexiconID, (int) 0, (int) 0);}			
+            get { return (LorlavexSpeechResource)m_LorlavexLM.GetResourceNumberProperty(LorlavexResourceNumberProperty.kLorlavexResourceLexiconSpeechResource, m_nLexiconID, 0, 0);}			
 		}
 
 		/// <summary>
@@ -100,7 +100,7 @@ namespace Lorlavex.LexiconKit
 		{
 			// Passing 0 as the word ID asks for the total across the lexicon rather than one
 			// entry.
-			return m_LorlavexLM.GetResourceCount(eLorlavexSpeechResource,(int)m_nLexiconID,(int)0);							
+			return m_LorlavexLM.GetResourceCount(eLorlavexSpeechResource,m_nLexiconID,0);							
 		}
 				
 		/// <summary>
@@ -111,7 +111,7 @@ namespace Lorlavex.LexiconKit
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 			get 
             {
-                return (string)m_LorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.kLorlavexResourceLexiconEngine, (int)m_nLexiconID, 0, 0);
+                return m_LorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.kLorlavexResourceLexiconEngine, m_nLexiconID, 0, 0);
             }
 		}
 
@@ -123,7 +123,7 @@ namespace Lorlavex.LexiconKit
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 			get 
             {
-                return (string)m_LorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.kLorlavexResourceLexiconLanguage, (int)m_nLexiconID, 0, 0);				
+                return m_LorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.kLorlavexResourceLexiconLanguage, m_nLexiconID, 0, 0);				
             }
 		}
 
@@ -135,7 +135,7 @@ namespace Lorlavex.LexiconKit
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 			get 
             {
-                return (string)m_LorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.kLorlavexResourceLexiconName, (int)m_nLexiconID, 0, 0);
+                return m_LorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.kLorlavexResourceLexiconName, m_nLexiconID, 0, 0);
 			} 
 		}
 	}

@@ -21,7 +21,7 @@ get{return (LorlavexCallback) lorlavexLM.GetResourceNumberProperty(LorlavexResou
 
 public string File
 {
-get{return (string) lorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.LorlavexCallbackFile, eventId, 0, 0);}}
+get{return lorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.LorlavexCallbackFile, eventId, 0, 0);}}
 
 
 public int Flags
@@ -31,7 +31,7 @@ get{return lorlavexLM.GetResourceNumberProperty(LorlavexResourceNumberProperty.L
 
 public string Function
 {
-get{return (string) lorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.LorlavexCallbackFunction, eventId, 0, 0);}}
+get{return lorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.LorlavexCallbackFunction, eventId, 0, 0);}}
 
 
 public int ID
@@ -47,7 +47,7 @@ get{return lorlavexLM.GetResourceNumberProperty(LorlavexResourceNumberProperty.L
 
 public string Text
 {
-get{return (string) lorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.LorlavexCallbackText, eventId, 0, 0);}}
+get{return lorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.LorlavexCallbackText, eventId, 0, 0);}}
 
 // Instance vars.
 private int eventId;

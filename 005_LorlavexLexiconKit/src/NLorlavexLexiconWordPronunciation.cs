@@ -23,7 +23,7 @@ get{return (LorlavexPartOfSpeech) lorlavexLM.GetResourceNumberProperty(LorlavexR
 
 public string Phonemes
 {
-get{return (string) lorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.LorlavexPronunciationPhonemes, lexiconId, wordId, pronunciationId);}}
+get{return lorlavexLM.GetResourceStringProperty(LorlavexResourceStringProperty.LorlavexPronunciationPhonemes, lexiconId, wordId, pronunciationId);}}
 
 
 public int PronunciationType

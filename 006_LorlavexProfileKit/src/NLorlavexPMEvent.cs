@@ -35,19 +35,19 @@ namespace Lorlavex.ProfileKit
         public string Command
         {
             [MethodImpl(MethodImplOptions.NoInlining)]
-            get { return (string)_lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.Command, _resourceIndex, 0, 0); } 
+            get { return _lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.Command, _resourceIndex, 0, 0); } 
         }
         
         public string File
         {
             [MethodImpl(MethodImplOptions.NoInlining)]
-            get { return (string)_lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.File, _resourceIndex, 0, 0); } 
+            get { return _lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.File, _resourceIndex, 0, 0); } 
         }
         
         public string Function
         {
             [MethodImpl(MethodImplOptions.NoInlining)]
-            get { return (string)_lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.Function, _resourceIndex, 0, 0); } 
+            get { return _lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.Function, _resourceIndex, 0, 0); } 
         }
         
         public int ID
@@ -67,7 +67,7 @@ namespace Lorlavex.ProfileKit
         public string Phrase
         {
             [MethodImpl(MethodImplOptions.NoInlining)]
-            get { return (string)_lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.Phrase, _resourceIndex, 0, 0); } 
+            get { return _lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.Phrase, _resourceIndex, 0, 0); } 
         }
         
         public int Progress
@@ -79,7 +79,7 @@ namespace Lorlavex.ProfileKit
         public string Text
         {
             [MethodImpl(MethodImplOptions.NoInlining)]
-            get { return (string)_lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.Text, _resourceIndex, 0, 0); } 
+            get { return _lorlavexObject.GetResourceStringProperty(Lorlavex.Shared.LorlavexResourceStringProperty.Text, _resourceIndex, 0, 0); } 
         }
         
         
