@@ -12,7 +12,6 @@ namespace Lorlavex.ProfileKit
     {
         private int _resourceIndex;
         private NLorlavexObject _lorlavexObject;
-        static NLorlavexPMEvent() { }
 
         /// <summary>
         /// Views the event at resourceIndex of lorlavexObject, the object that raised it.
@@ -89,12 +88,11 @@ namespace Lorlavex.ProfileKit
             get { 
                 // The value is read as Windows file time, in 100-nanosecond ticks since 1601-01-01
                 // UTC.
-                ulong reference = _lorlavexObject.GetResourceLargeNumberProperty(Lorlavex.Shared.LorlavexResourceNumberProperty.TimeStamp, _resourceIndex, 0, 0); 
+                ulong fileTime = _lorlavexObject.GetResourceLargeNumberProperty(Lorlavex.Shared.LorlavexResourceNumberProperty.TimeStamp, _resourceIndex, 0, 0); 
                 // The unchecked cast turns values above long.MaxValue into negative numbers, and
                 // FromFileTimeUtc throws ArgumentOutOfRangeException for those. A value of 0 gives
                 // 1601-01-01 00:00 UTC.
-                DateTime dt = DateTime.FromFileTimeUtc((long)reference);
-                return(dt);
+                return DateTime.FromFileTimeUtc((long)fileTime);
             }
         }
         
@@ -102,9 +100,8 @@ namespace Lorlavex.ProfileKit
         {
             [MethodImpl(MethodImplOptions.NoInlining)]
             get { 
-                ulong reference = _lorlavexObject.GetResourceLargeNumberProperty(Lorlavex.Shared.LorlavexResourceNumberProperty.TimeStampEnd, _resourceIndex, 0, 0); 
-                DateTime dt = DateTime.FromFileTimeUtc((long)reference);
-                return(dt);
+                ulong fileTime = _lorlavexObject.GetResourceLargeNumberProperty(Lorlavex.Shared.LorlavexResourceNumberProperty.TimeStampEnd, _resourceIndex, 0, 0); 
+                return DateTime.FromFileTimeUtc((long)fileTime);
             }
         }
     }
