@@ -34,7 +34,7 @@ public class NLorlavexLM: NLorlavexObject, IDisposable
     private object mParms = null;
     private bool mfDisposed = false;
     /// <summary>
-    /// Not read or written in the shown code.
+    /// Not read or written.
     /// </summary>
     private Queue<HasEventArgs> mEventQueue = new Queue<HasEventArgs>();
     /// <summary>
@@ -74,7 +74,7 @@ public class NLorlavexLM: NLorlavexObject, IDisposable
     }
 
     /// <summary>
-    /// fDispose is ignored. No finalizer is shown, so the COM object is released only through
+    /// fDispose is ignored. There is no finalizer, so the COM object is released only through
     /// Dispose(). The flag makes repeat calls no-ops.
     /// </summary>
     private void Dispose(bool fDispose)
@@ -886,7 +886,7 @@ public class NLorlavexLM: NLorlavexObject, IDisposable
     public void ShowDialog(LorlavexDialog eLorlavexDialog)
     {
         // A zero handle and empty strings are the defaults for the full overload.
-        ShowDialog( eLorlavexDialog, (IntPtr)0, "", "");
+        ShowDialog( eLorlavexDialog, IntPtr.Zero, "", "");
     }
 
     /// <summary>
