@@ -53,14 +53,12 @@ namespace App.Commands
 		/// both methods use the same field.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.NoInlining)]
-		[SpecialName]
 		public PayloadItem GetPayload()
 		{
 			return payload;
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
-		[SpecialName]
 		public void SetPayload(PayloadItem payload)
 		{
 			this.payload = payload;
